@@ -166,7 +166,6 @@ Partial Class Form1
         '
         'btnEnd
         '
-        Me.btnEnd.Enabled = False
         Me.btnEnd.Location = New System.Drawing.Point(213, 234)
         Me.btnEnd.Name = "btnEnd"
         Me.btnEnd.Size = New System.Drawing.Size(56, 23)
