@@ -1,0 +1,107 @@
+' Tests of the window's jobs, through Form1 and the device library's stand-in (stubs/), whose
+' devices file TWKB_DEVICES each test writes.
+Public Class Form1Tests
+    Implements IDisposable
+
+    Private ReadOnly form As New it4_sample_vb.Form1
+    Private ReadOnly boxes As New List(Of String)
+    Private WithEvents closer As New Timer With {.Interval = 50}
+
+    Public Sub New()
+        Devices("KT001234 0", "KT000042 5")
+        form.Show()
+        closer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        closer.Stop()
+        form.Dispose()
+    End Sub
+
+    Private Shared Sub Devices(ParamArray lines As String())
+        IO.File.WriteAllLines(Environment.GetEnvironmentVariable("TWKB_DEVICES"), lines)
+    End Sub
+
+    ' Closes a message box that is open and keeps its text, which Mono holds in msgbox_text.
+    Private Sub closer_Tick(sender As Object, e As EventArgs) Handles closer.Tick
+        Dim box As Form = Nothing
+        For Each f As Form In Application.OpenForms
+            If f IsNot form Then box = f
+        Next
+        If box Is Nothing Then Exit Sub
+        boxes.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+        box.Close()
+    End Sub
+
+    Private Sub Pump(milliseconds As Integer)
+        Dim until = Date.Now.AddMilliseconds(milliseconds)
+        While Date.Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+    End Sub
+
+    Private Sub Connect(serial As String)
+        form.textSerial.Text = serial
+        form.btnConnect.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub ProgramStartsWithItsWindow()
+        Using program = Process.Start("mono", """" & GetType(it4_sample_vb.Form1).Assembly.Location & """")
+            Assert.False(program.WaitForExit(5000))
+            program.Kill()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EndClosesTheWindow()
+        form.btnEnd.PerformClick()
+        Assert.True(form.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub ConnectWithZeroTakesTheFirstDevice()
+        Connect("0")
+        Assert.Equal({"KT001234 のデバイスに接続しました。"}, boxes)
+        Assert.True(form.btnDisconnect.Enabled)
+        Assert.False(form.btnConnect.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ConnectByLastDigitsTakesThatDeviceAndRefusesAnUnknownOne()
+        Connect("99")
+        Assert.Equal({"デバイスに接続できませんでした。TWKB_STATUS = 0x00000001"}, boxes)
+        Assert.True(form.btnConnect.Enabled)
+        Assert.False(form.btnDisconnect.Enabled)
+        Connect("42")
+        Assert.Equal("KT000042 のデバイスに接続しました。", boxes(1))
+        Assert.True(form.btnDisconnect.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub KeysFollowTheSwitchesAndARemovedDeviceIsDisconnected()
+        Connect("42")
+        Pump(300)
+        Assert.Equal({True, False, True, False}, {form.CheckKey1.Checked, form.CheckKey2.Checked, form.CheckKey3.Checked, form.CheckKey4.Checked})
+        Devices("KT001234 0", "KT000042 10")
+        Pump(300)
+        Assert.Equal({False, True, False, True}, {form.CheckKey1.Checked, form.CheckKey2.Checked, form.CheckKey3.Checked, form.CheckKey4.Checked})
+        Devices("KT001234 0")
+        Pump(300)
+        Assert.Equal({"KT000042 のデバイスに接続しました。", "エラーが発生しました。TWKB_STATUS = 0x00000001"}, boxes)
+        Assert.True(form.btnConnect.Enabled)
+        Assert.False(form.btnDisconnect.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub DisconnectSwapsTheButtonsBackAndAllowsANewConnect()
+        Connect("0")
+        form.btnDisconnect.PerformClick()
+        Assert.True(form.btnConnect.Enabled)
+        Assert.False(form.btnDisconnect.Enabled)
+        Connect("42")
+        Assert.Equal("KT000042 のデバイスに接続しました。", boxes(1))
+        Assert.True(form.btnDisconnect.Enabled)
+    End Sub
+End Class
