@@ -46,6 +46,15 @@ Public Class Form1Tests
         form.btnConnect.PerformClick()
     End Sub
 
+    ' Only 切断 is enabled while connected, only 接続 while not.
+    Private Sub AssertConnected(connected As Boolean)
+        Assert.Equal({Not connected, connected}, {form.btnConnect.Enabled, form.btnDisconnect.Enabled})
+    End Sub
+
+    Private Function Keys() As Boolean()
+        Return {form.CheckKey1.Checked, form.CheckKey2.Checked, form.CheckKey3.Checked, form.CheckKey4.Checked}
+    End Function
+
     <Fact>
     Public Sub ProgramStartsWithItsWindow()
         Using program = Process.Start("mono", """" & GetType(it4_sample_vb.Form1).Assembly.Location & """")
@@ -64,44 +73,40 @@ Public Class Form1Tests
     Public Sub ConnectWithZeroTakesTheFirstDevice()
         Connect("0")
         Assert.Equal({"KT001234 のデバイスに接続しました。"}, boxes)
-        Assert.True(form.btnDisconnect.Enabled)
-        Assert.False(form.btnConnect.Enabled)
+        AssertConnected(True)
     End Sub
 
     <Fact>
     Public Sub ConnectByLastDigitsTakesThatDeviceAndRefusesAnUnknownOne()
         Connect("99")
         Assert.Equal({"デバイスに接続できませんでした。TWKB_STATUS = 0x00000001"}, boxes)
-        Assert.True(form.btnConnect.Enabled)
-        Assert.False(form.btnDisconnect.Enabled)
+        AssertConnected(False)
         Connect("42")
         Assert.Equal("KT000042 のデバイスに接続しました。", boxes(1))
-        Assert.True(form.btnDisconnect.Enabled)
+        AssertConnected(True)
     End Sub
 
     <Fact>
     Public Sub KeysFollowTheSwitchesAndARemovedDeviceIsDisconnected()
         Connect("42")
         Pump(300)
-        Assert.Equal({True, False, True, False}, {form.CheckKey1.Checked, form.CheckKey2.Checked, form.CheckKey3.Checked, form.CheckKey4.Checked})
+        Assert.Equal({True, False, True, False}, Keys())
         Devices("KT001234 0", "KT000042 10")
         Pump(300)
-        Assert.Equal({False, True, False, True}, {form.CheckKey1.Checked, form.CheckKey2.Checked, form.CheckKey3.Checked, form.CheckKey4.Checked})
+        Assert.Equal({False, True, False, True}, Keys())
         Devices("KT001234 0")
         Pump(300)
         Assert.Equal({"KT000042 のデバイスに接続しました。", "エラーが発生しました。TWKB_STATUS = 0x00000001"}, boxes)
-        Assert.True(form.btnConnect.Enabled)
-        Assert.False(form.btnDisconnect.Enabled)
+        AssertConnected(False)
     End Sub
 
     <Fact>
     Public Sub DisconnectSwapsTheButtonsBackAndAllowsANewConnect()
         Connect("0")
         form.btnDisconnect.PerformClick()
-        Assert.True(form.btnConnect.Enabled)
-        Assert.False(form.btnDisconnect.Enabled)
+        AssertConnected(False)
         Connect("42")
         Assert.Equal("KT000042 のデバイスに接続しました。", boxes(1))
-        Assert.True(form.btnDisconnect.Enabled)
+        AssertConnected(True)
     End Sub
 End Class
