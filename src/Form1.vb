@@ -12,6 +12,9 @@ Public Class Form1
 
         If textSerial.Text = "0" Then
             stat = TWKB_Open(m_hDev, Nothing)        ' デバイスを接続
+        ElseIf Not IsNumeric(textSerial.Text) Then
+            MsgBox("シリアル番号の下4桁を数字で入力してください。", MsgBoxStyle.Exclamation)
+            Exit Sub
         Else
             stat = TWKB_Open(m_hDev, String.Format("KT{0:D6}", CInt(textSerial.Text)))  'KT001234のようにシリアルにあったデバイスを接続
         End If
@@ -22,6 +25,8 @@ Public Class Form1
 
         stat = TWKB_GetSerial(m_hDev, serial)       'シリアルの取得
         If stat <> 0 Then
+            TWKB_Close(m_hDev)                      '閉じる
+            m_hDev = IntPtr.Zero
             MsgBox(String.Format("シリアルの取得に失敗しました。TWKB_STATUS = 0x{0:X8}", stat), MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -29,6 +34,8 @@ Public Class Form1
 
         stat = TWKB_KeyEnable(m_hDev, 0)            'キーボード動作の停止
         If stat <> 0 Then
+            TWKB_Close(m_hDev)                      '閉じる
+            m_hDev = IntPtr.Zero
             MsgBox(String.Format("キーボード動作の停止に失敗しました。TWKB_STATUS = 0x{0:X8}", stat), MsgBoxStyle.Exclamation)
             Exit Sub
         End If

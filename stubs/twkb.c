@@ -46,6 +46,9 @@ int TWKB_GetSerial(device *h, char *serial)
 
 int TWKB_KeyEnable(device *h, int enable)
 {
+    char name[9];
+    int bits;
+    if (!find(h->serial, name, &bits)) return TWKB_NOT_FOUND;
     h->keyboard = enable;
     fprintf(stderr, "TWKB %s: keyboard operation %s\n", h->serial, enable ? "started" : "stopped");
     return 0;

@@ -6,6 +6,7 @@ Public Class Form1Tests
     Private ReadOnly form As New it4_sample_vb.Form1
     Private ReadOnly boxes As New List(Of String)
     Private WithEvents closer As New Timer With {.Interval = 50}
+    Private onBox As Action
 
     Public Sub New()
         Devices("KT001234 0", "KT000042 5")
@@ -22,7 +23,8 @@ Public Class Form1Tests
         IO.File.WriteAllLines(Environment.GetEnvironmentVariable("TWKB_DEVICES"), lines)
     End Sub
 
-    ' Closes a message box that is open and keeps its text, which Mono holds in msgbox_text.
+    ' Closes a message box that is open and keeps its text, which Mono holds in msgbox_text; runs
+    ' onBox first.
     Private Sub closer_Tick(sender As Object, e As EventArgs) Handles closer.Tick
         Dim box As Form = Nothing
         For Each f As Form In Application.OpenForms
@@ -30,6 +32,7 @@ Public Class Form1Tests
         Next
         If box Is Nothing Then Exit Sub
         boxes.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+        onBox?.Invoke()
         box.Close()
     End Sub
 
@@ -77,12 +80,24 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub ConnectByLastDigitsTakesThatDeviceAndRefusesAnUnknownOne()
+    Public Sub ConnectByLastDigitsTakesThatDeviceAndRefusesAnUnknownOneOrNoDigits()
         Connect("99")
-        Assert.Equal({"デバイスに接続できませんでした。TWKB_STATUS = 0x00000001"}, boxes)
+        Connect("")
+        Assert.Equal({"デバイスに接続できませんでした。TWKB_STATUS = 0x00000001", "シリアル番号の下4桁を数字で入力してください。"}, boxes)
         AssertConnected(False)
         Connect("42")
-        Assert.Equal("KT000042 のデバイスに接続しました。", boxes(1))
+        Assert.Equal("KT000042 のデバイスに接続しました。", boxes(2))
+        AssertConnected(True)
+    End Sub
+
+    <Fact>
+    Public Sub AFailedKeyboardStopClosesTheDeviceForANewConnect()
+        onBox = Sub() Devices("KT001234 0")     ' unplugs KT000042 while its first box is open
+        Connect("42")
+        onBox = Nothing
+        Devices("KT000042 5")
+        Connect("42")
+        Assert.Equal({"KT000042 のデバイスに接続しました。", "キーボード動作の停止に失敗しました。TWKB_STATUS = 0x00000001", "KT000042 のデバイスに接続しました。"}, boxes)
         AssertConnected(True)
     End Sub
 
@@ -96,7 +111,7 @@ Public Class Form1Tests
         Assert.Equal({False, True, False, True}, Keys())
         Devices("KT001234 0")
         Pump(300)
-        Assert.Equal({"KT000042 のデバイスに接続しました。", "エラーが発生しました。TWKB_STATUS = 0x00000001"}, boxes)
+        Assert.Equal({"KT000042 のデバイスに接続しました。", "キーボード動作の開始に失敗しました。TWKB_STATUS = 0x00000001", "エラーが発生しました。TWKB_STATUS = 0x00000001"}, boxes)
         AssertConnected(False)
     End Sub
 
