@@ -8,7 +8,7 @@
 
 #define TWKB_NOT_FOUND 0x00000001
 
-typedef struct { char serial[9]; int keyboard; unsigned char led; } device;
+typedef struct { char serial[9]; } device;
 
 /* Finds the line of serial (the first line when serial is NULL); copies its serial and bits. */
 static int find(const char *serial, char *found, int *bits)
@@ -30,7 +30,7 @@ static int find(const char *serial, char *found, int *bits)
 
 int TWKB_Open(device **handle, const char *serial)
 {
-    device d = { "", -1, 0 };
+    device d = { "" };
     int bits;
     if (!find(serial, d.serial, &bits)) return TWKB_NOT_FOUND;
     *handle = malloc(sizeof d);
@@ -49,7 +49,6 @@ int TWKB_KeyEnable(device *h, int enable)
     char name[9];
     int bits;
     if (!find(h->serial, name, &bits)) return TWKB_NOT_FOUND;
-    h->keyboard = enable;
     fprintf(stderr, "TWKB %s: keyboard operation %s\n", h->serial, enable ? "started" : "stopped");
     return 0;
 }
@@ -60,7 +59,6 @@ int TWKB_ReadSw(device *h, unsigned char *sw, unsigned char led)
     int bits;
     if (!find(h->serial, name, &bits)) return TWKB_NOT_FOUND;
     *sw = (unsigned char)bits;
-    h->led = led;
     return 0;
 }
 
